@@ -32,7 +32,7 @@ Partial Public Class App
             Dim errorMsg As String = e.ExceptionObject.Message + e.ExceptionObject.StackTrace
             ' The text is placed inside a double-quoted JavaScript string, so a raw quote or line
             ' break would end that string early.
-            errorMsg = errorMsg.Replace(""""c, "'"c).Replace(ChrW(13) & ChrW(10), "\n")
+            errorMsg = errorMsg.Replace(""""c, "'"c).Replace(ChrW(13) & ChrW(10), "\n").Replace(ChrW(10), "\n")
 
             HtmlPage.Window.Eval("throw new Error(""Unhandled Error in Silverlight Application " + errorMsg + """);")
         Catch
