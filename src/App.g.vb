@@ -1,4 +1,4 @@
-' Written by hand for the Silverlight build, from App.xaml, which declares nothing; Main plays the plug-in's start.
+' Written by hand for the Silverlight build, from App.xaml; Main plays the plug-in's start.
 Partial Public Class App
     Private Sub InitializeComponent()
     End Sub

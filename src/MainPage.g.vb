@@ -6,12 +6,10 @@ Partial Public Class MainPage
 
     Private Sub InitializeComponent()
         LayoutRoot = New Grid With {.Background = "White"}
-        LayoutRoot.RowDefinitions.Add(New RowDefinition With {.Height = "*"})
-        LayoutRoot.RowDefinitions.Add(New RowDefinition With {.Height = "Auto"})
+        LayoutRoot.RowDefinitions.AddRange({New RowDefinition With {.Height = "*"}, New RowDefinition With {.Height = "Auto"}})
         grvItems = New RadGridView With {.AutoGenerateColumns = True}
         pagerItems = New RadDataPager With {.Source = grvItems.Items, .PageSize = 10}
-        LayoutRoot.Children.Add(grvItems)
-        LayoutRoot.Children.Add(pagerItems)
+        LayoutRoot.Children.AddRange({grvItems, pagerItems})
         Content = LayoutRoot
     End Sub
 End Class

@@ -1,5 +1,5 @@
 ' Stand-in for the Silverlight runtime and browser plug-in: only what this project calls.
-Namespace System.Windows
+Namespace Global.System.Windows
     Public Class StartupEventArgs
     End Class
 
@@ -26,17 +26,17 @@ Namespace System.Windows
         Public Event Startup As EventHandler(Of StartupEventArgs)
         Public Event [Exit] As EventHandler
         Public Event UnhandledException As EventHandler(Of ApplicationUnhandledExceptionEventArgs)
-        Public RootVisual As Controls.UserControl
+        Public RootVisual As UserControl
 
-        ' Plays the plug-in: starts the application, then clicks the given page numbers.
+        ' Plays the plug-in: starts the application, then clicks the given pages.
         Public Sub Run(pages As String())
             Perform(Sub()
                         RaiseEvent Startup(Me, New StartupEventArgs)
                         RootVisual.RaiseLoaded()
                     End Sub)
-            Dim grid As Controls.Grid = RootVisual.Content
+            Dim grid As Grid = RootVisual.Content
             For Each page In pages
-                Perform(Sub() grid.Children.OfType(Of Telerik.Windows.Controls.RadDataPager)().First().PageIndex = CInt(page) - 1)
+                Perform(Sub() grid.Children.OfType(Of RadDataPager)().First().PageIndex = CInt(page) - 1)
             Next
             RaiseEvent [Exit](Me, EventArgs.Empty)
         End Sub
@@ -54,7 +54,7 @@ Namespace System.Windows
     End Class
 End Namespace
 
-Namespace System.Windows.Controls
+Namespace Global.System.Windows.Controls
     Public Class UserControl
         Public Event Loaded As EventHandler(Of RoutedEventArgs)
         Public Content As Object
@@ -79,13 +79,11 @@ Namespace System.Windows.Controls
     End Class
 End Namespace
 
-Namespace System.Windows.Browser
+Namespace Global.System.Windows.Browser
+    ' Eval writes the browser's script to standard error.
     Public Class HtmlPage
-        Public Shared ReadOnly Window As New HtmlWindow
-    End Class
+        Public Shared ReadOnly Window As New HtmlPage
 
-    ' Writes to standard error the script that the browser would run.
-    Public Class HtmlWindow
         Public Sub Eval(script As String)
             Console.Error.WriteLine(script)
         End Sub

@@ -1,5 +1,5 @@
 ' Stand-in for Telerik's RadGridView and RadDataPager: only what this project calls.
-Namespace Telerik.Windows.Controls
+Namespace Global.Telerik.Windows.Controls
     Public Class RadGridView
         Public AutoGenerateColumns As Boolean
         Public ItemsSource As IEnumerable
@@ -30,11 +30,9 @@ Namespace Telerik.Windows.Controls
             End Set
         End Property
 
-        Private ReadOnly Property PageCount As Integer
-            Get
-                Return Math.Ceiling(Source.ItemsSource.Cast(Of Object)().Count() / Source.PageSize)
-            End Get
-        End Property
+        Private Function PageCount() As Integer
+            Return Math.Ceiling(Source.ItemsSource.Cast(Of Object)().Count() / Source.PageSize)
+        End Function
 
         Public Overrides Function ToString() As String
             Return $"Page {Source.PageIndex + 1} of {PageCount}"
