@@ -34,9 +34,9 @@ Namespace Global.System.Windows
                         RaiseEvent Startup(Me, New StartupEventArgs)
                         RootVisual.RaiseLoaded()
                     End Sub)
-            Dim grid As Grid = RootVisual.Content
+            Dim pager = CType(RootVisual.Content, Grid).Children.OfType(Of RadDataPager)().First()
             For Each page In pages
-                Perform(Sub() grid.Children.OfType(Of RadDataPager)().First().PageIndex = CInt(page) - 1)
+                Perform(Sub() pager.PageIndex = CInt(page) - 1)
             Next
             RaiseEvent [Exit](Me, EventArgs.Empty)
         End Sub
